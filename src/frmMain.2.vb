@@ -2,13 +2,18 @@ Imports Microsoft.Win32
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Public Declare Function SetFileAttributes Lib "kernel32" Alias "SetFileAttributesA" (ByVal lpFileName As String, ByVal dwFileAttributes As Integer) As Integer
-
     Private Sub cmbAlibredirSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAlibredirSearch.Click
         FolderBrowserDialog1.ShowDialog()
         txtfilepath.Text = FolderBrowserDialog1.SelectedPath
         path = txtfilepath.Text
         checkfiles()
+    End Sub
+    Private Sub Tabmain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tabmain.SelectedIndexChanged
+        ' Windows' TabControl hides every unselected page when the selection changes, Mono's only
+        ' the page it leaves, so a page shown by checkfiles would stay above the selected one.
+        For Each page As System.Windows.Forms.TabPage In Tabmain.TabPages
+            If page IsNot Tabmain.SelectedTab Then page.Hide()
+        Next
     End Sub
     Public Sub checkfiles()
         On Error Resume Next
@@ -43,17 +48,21 @@ Partial Public Class frmMain
         checkfiles()
         changed = False
         newpos = -1
-        PictureBox1.Image = My.Resources.logo_calnevan_RGB
+        PictureBox1.Image = My.Resources.logo_o_punkt_RGB
         PictureBox1.Width = 720
         PictureBox1.Height = 314
     End Sub
 
     Private Sub tabmaterial_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabmaterial.Enter
+        ' Mono raises Enter again on every focus change inside the page; the file is read only
+        ' when the page is really entered. tabmaterial_Leave clears section.
+        If section = "Materialien" Then Exit Sub
         On Error GoTo L0
         filecontent = FileIO.FileSystem.ReadAllText(path & "\alibre_unicode.mtl") 'unveränderte quelldatei einlesen
-        ' Splitting on CR alone leaves the LF of each CRLF at the start of every following piece,
-        ' so parse_material skips one character before testing the line type.
-        orig = filecontent.Split("" & Chr(13)) 'unveränderte quelldatei umwandeln
+        ' Splitting on CR alone leaves the LF of each CRLF at the start of every following piece.
+        ' An LF is put before the first line too, so parse_material skips one character of every
+        ' line before testing the line type.
+        orig = (vbLf & filecontent).Split("" & Chr(13)) 'unveränderte quelldatei umwandeln
         section = "Materialien"
         parse_material()
         lock_material()
@@ -90,6 +99,7 @@ L0:     tabstart.Show()
                 save_material()
             End If
         End If
+        section = ""
     End Sub
 #Region "Material"
     Private Sub parse_material()
@@ -103,7 +113,8 @@ L0:     tabstart.Show()
             ' save. Any line that is neither ";" nor "*" is dropped and does not come back when
             ' the file is saved.
             If orig(i).Substring(1).StartsWith(";") Then
-                comment = comment & Trim(orig(i)) & vbCrLf
+                ' String.Trim also removes the leading LF, which the VB Trim function keeps.
+                comment = comment & orig(i).Trim & vbCrLf
             ElseIf orig(i).Substring(1).StartsWith("*") Then
                 ' Substring(2) drops the leading LF and the "*" marker, leaving
                 ' "name,density,value,value".
@@ -307,9 +318,12 @@ L0:     tabstart.Show()
 #End Region
 
     Private Sub tabgewinde_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabgewinde.Enter
+        ' Read only when the page is really entered, as in tabmaterial_Enter.
+        If section = "Gewinde" Then Exit Sub
         filecontent = FileIO.FileSystem.ReadAllText(path & "\alibre_unicode.thd") 'unveränderte quelldatei einlesen
-        ' Same CR split as for the material file, so each line after the first keeps a leading LF.
-        orig = filecontent.Split("" & Chr(13)) 'unveränderte quelldatei umwandeln
+        ' Same CR split as for the material file, with an LF before the first line too, so every
+        ' line starts with an LF.
+        orig = (vbLf & filecontent).Split("" & Chr(13)) 'unveränderte quelldatei umwandeln
         section = "Gewinde"
         parse_gewinde()
         lock_gewinde()

@@ -10,6 +10,8 @@ Public Class frmneu
     Public listcount As Integer
 
     Private Sub cmdabort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdabort.Click
+        ' Cancel passes back -1, so the main window keeps editing the selected entry.
+        newpos = -1
         Me.Close()
     End Sub
 
