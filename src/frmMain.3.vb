@@ -33,20 +33,20 @@ Partial Public Class frmMain
                         'außen
                         ' A thread without a partner line has no second row to write into.
                         If Not content2.Item(oldindex).Equals(0) Then
-                            content2.Item(oldindex)(0) = txtgwname.Text
-                            content2.Item(oldindex)(1) = txtgwasteigung.Text
-                            content2.Item(oldindex)(2) = txtgwakernlochdurchmesser.Text
-                            content2.Item(oldindex)(3) = txtgwatolleranzinnen.Text
-                            content2.Item(oldindex)(4) = txtgwaaußeninnen.Text
-                            content2.Item(oldindex)(5) = txtgwakerninnen.Text
-                            content2.Item(oldindex)(6) = txtgwaflankeninnen.Text
-                            content2.Item(oldindex)(7) = txtgwatolleranzaußen.Text
-                            content2.Item(oldindex)(8) = txtgwaaußenaußen.Text
-                            content2.Item(oldindex)(9) = txtgwakernaußen.Text
-                            content2.Item(oldindex)(10) = txtgwaflankenaußen.Text
-                            ' Copying the type from the internal half keeps both halves of a pair on
-                            ' the same type.
-                            content2.Item(oldindex)(11) = content.Item(oldindex)(11)
+                        content2.Item(oldindex)(0) = txtgwname.Text
+                        content2.Item(oldindex)(1) = txtgwasteigung.Text
+                        content2.Item(oldindex)(2) = txtgwakernlochdurchmesser.Text
+                        content2.Item(oldindex)(3) = txtgwatolleranzinnen.Text
+                        content2.Item(oldindex)(4) = txtgwaaußeninnen.Text
+                        content2.Item(oldindex)(5) = txtgwakerninnen.Text
+                        content2.Item(oldindex)(6) = txtgwaflankeninnen.Text
+                        content2.Item(oldindex)(7) = txtgwatolleranzaußen.Text
+                        content2.Item(oldindex)(8) = txtgwaaußenaußen.Text
+                        content2.Item(oldindex)(9) = txtgwakernaußen.Text
+                        content2.Item(oldindex)(10) = txtgwaflankenaußen.Text
+                        ' Copying the type from the internal half keeps both halves of a pair on
+                        ' the same type.
+                        content2.Item(oldindex)(11) = content.Item(oldindex)(11)
                         End If
 
                     End If

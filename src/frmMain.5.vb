@@ -3,8 +3,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The edits are written into the previous row at oldindex before anything else happens. The
-    ''' reload at the end runs whether the user answered Yes or No, and even when nothing changed,
-    ''' but only while an entry is selected: a save rebuilds the list without a selection.
+    ''' reload at the end runs whether the user answered Yes or No, and even when nothing changed.
+    ''' It is skipped when no entry is selected: a save rebuilds the list without a selection.
     ''' </summary>
     Private Sub lstgewinde_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstgewinde.SelectedIndexChanged
         If changed = True Then
@@ -33,20 +33,20 @@ Partial Public Class frmMain
                         ''Americanisch Edit
                         ' A thread without a partner line has no second row to write into.
                         If Not content2(oldindex).Equals(0) Then
-                            content2(oldindex)(0) = txtgwname.Text 'Bezeichnung
-                            content2(oldindex)(1) = txtgwasteigung.Text 'Isteigung
-                            content2(oldindex)(2) = txtgwakernlochdurchmesser.Text 'IKernlochdurchmesser
-                            content2(oldindex)(3) = txtgwatolleranzinnen.Text 'ITolleranzInnen
-                            content2(oldindex)(4) = txtgwaaußeninnen.Text 'IAußenInnen
-                            content2(oldindex)(5) = txtgwakerninnen.Text 'IKernInnen
-                            content2(oldindex)(6) = txtgwaflankeninnen.Text 'IFlankeInnen
-                            content2(oldindex)(7) = txtgwatolleranzaußen.Text 'ITolleranzAussen
-                            content2(oldindex)(8) = txtgwaaußenaußen.Text 'IAussenAussen
-                            content2(oldindex)(9) = txtgwakernaußen.Text 'IKernAussen
-                            content2(oldindex)(10) = txtgwaflankenaußen.Text 'IFlankeAussen
-                            ' The imperial row takes its type from the metric row, so both sets always
-                            ' carry the same type.
-                            content2(oldindex)(11) = content(oldindex)(11)
+                        content2(oldindex)(0) = txtgwname.Text 'Bezeichnung
+                        content2(oldindex)(1) = txtgwasteigung.Text 'Isteigung
+                        content2(oldindex)(2) = txtgwakernlochdurchmesser.Text 'IKernlochdurchmesser
+                        content2(oldindex)(3) = txtgwatolleranzinnen.Text 'ITolleranzInnen
+                        content2(oldindex)(4) = txtgwaaußeninnen.Text 'IAußenInnen
+                        content2(oldindex)(5) = txtgwakerninnen.Text 'IKernInnen
+                        content2(oldindex)(6) = txtgwaflankeninnen.Text 'IFlankeInnen
+                        content2(oldindex)(7) = txtgwatolleranzaußen.Text 'ITolleranzAussen
+                        content2(oldindex)(8) = txtgwaaußenaußen.Text 'IAussenAussen
+                        content2(oldindex)(9) = txtgwakernaußen.Text 'IKernAussen
+                        content2(oldindex)(10) = txtgwaflankenaußen.Text 'IFlankeAussen
+                        ' The imperial row takes its type from the metric row, so both sets always
+                        ' carry the same type.
+                        content2(oldindex)(11) = content(oldindex)(11)
                         End If
 
 
