@@ -7,6 +7,8 @@ Partial Public Class frmMain
         txtfilepath.Text = FolderBrowserDialog1.SelectedPath
         path = txtfilepath.Text
         checkfiles()
+        ' The Settings tab stays selected; under Mono the pages shown by checkfiles would cover it.
+        Tabmain_SelectedIndexChanged(sender, e)
     End Sub
     Private Sub Tabmain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tabmain.SelectedIndexChanged
         ' Windows' TabControl hides every unselected page when the selection changes, Mono's only

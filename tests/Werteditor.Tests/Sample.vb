@@ -6,7 +6,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Base of the tests: a new copy of the sample System Files for each test, the main form made
-''' as the program's start makes it, and a timer that answers the form's message boxes.
+''' as the program's start makes it, and a timer that answers the form's message boxes and folder dialog.
 ''' </summary>
 Public MustInherit Class FormTest
     Implements IDisposable
@@ -53,6 +53,10 @@ Public MustInherit Class FormTest
             Boxes.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box))
             Dim buttons = box.Controls.OfType(Of Button)()
             If buttons.Any(Function(b) b.Text = Antwort) Then buttons.First(Function(b) b.Text = Antwort).PerformClick() Else buttons.First().PerformClick()
+        Next
+        ' Mono's folder dialog: OK takes the SelectedPath that the test set before the click.
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "DialogForm").ToList()
+            dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
         Next
     End Sub
 

@@ -43,6 +43,30 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Browse_ToAFolderWithTheFiles_KeepsSettingsInFrontAndListsThatFoldersMaterials()
+        Dim form = Start()
+        Tab(form, form.tabstart)
+        ' Without MONO_IOMAP the program's backslash path is found as a file of that name beside the folder.
+        Dim wahl As String = Path.Combine(Environment.CurrentDirectory, "wahl")
+        Directory.CreateDirectory(wahl)
+        File.Copy(Mtl, wahl & "\alibre_unicode.mtl")
+        File.Copy(Thd, wahl & "\alibre_unicode.thd")
+        File.AppendAllText(wahl & "\alibre_unicode.mtl", "*Brass,8.5,gram,cm" & vbCrLf)
+        form.FolderBrowserDialog1.SelectedPath = wahl
+        form.cmbAlibredirSearch.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(wahl, form.txtfilepath.Text)
+        Assert.Equal("Alibre System Files found", form.lblFileopen.Text)
+        Assert.Equal(Drawing.Color.DarkGreen, form.lblFileopen.ForeColor)
+        Assert.Empty(Boxes)
+        Assert.True(form.tabstart.Visible)
+        Assert.False(form.tabmaterial.Visible)
+        Assert.False(form.tabgewinde.Visible)
+        Tab(form, form.tabmaterial)
+        Assert.Equal({"Steel", "Aluminium cast", "Copper", "ABS", "Brass"}, form.lstmat.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
     Public Sub Comma_TypedIntoAnyField_BecomesAPeriod()
         Dim form = Start()
         Dim felder = form.tabmaterial.Controls.OfType(Of MaskedTextBox).Concat(form.tabgewinde.Controls.OfType(Of MaskedTextBox)).ToList()
