@@ -50,7 +50,6 @@ Public Class StartTests
         Dim wahl As String = Path.Combine(Environment.CurrentDirectory, "wahl")
         Directory.CreateDirectory(wahl)
         File.Copy(Mtl, wahl & "\alibre_unicode.mtl")
-        File.Copy(Thd, wahl & "\alibre_unicode.thd")
         File.AppendAllText(wahl & "\alibre_unicode.mtl", "*Brass,8.5,gram,cm" & vbCrLf)
         form.FolderBrowserDialog1.SelectedPath = wahl
         form.cmbAlibredirSearch.PerformClick()
