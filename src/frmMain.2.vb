@@ -44,6 +44,7 @@ Partial Public Class frmMain
         ' below it.
         Dim regkey1 As Microsoft.Win32.RegistryKey = regkey.OpenSubKey("SOFTWARE\\Microsoft\\Windows\CurrentVersion\\Explorer\\Shell Folders", False)
         path = regkey1.GetValue("Common AppData")
+        regkey1.Close()
         FolderBrowserDialog1.SelectedPath = path & "\Alibre Design\System Files"
         txtfilepath.Text = FolderBrowserDialog1.SelectedPath
         Me.path = txtfilepath.Text
@@ -101,6 +102,8 @@ L0:     tabstart.Show()
                 save_material()
             End If
         End If
+        ' After No the edits are dropped, as in tabgewinde_Leave.
+        changed = False
         section = ""
     End Sub
 #Region "Material"
@@ -236,6 +239,7 @@ L0:     tabstart.Show()
         ' This runs before the new selection is loaded, so pending edits are written back to
         ' oldindex, not to the newly selected entry.
         If changed Then
+            Dim gewählt As Integer = lstmat.SelectedIndex
             Select Case MsgBox("Save Changes?", MsgBoxStyle.YesNo)
                 Case MsgBoxResult.Yes
                     If newpos.Equals(-1) Then
@@ -253,9 +257,13 @@ L0:     tabstart.Show()
                         array(2) = txtmatvolumen.Text
                         array(3) = txtmatlänge.Text
                         content.Insert(newpos, array)
+                        If newpos <= gewählt Then gewählt = gewählt + 1
                         newpos = -1
                     End If
                     save_material()
+                    ' The save rebuilds the list without a selection, so the chosen entry is
+                    ' selected again and loaded.
+                    lstmat.SelectedIndex = gewählt
             End Select
         End If
 
@@ -322,6 +330,7 @@ L0:     tabstart.Show()
     Private Sub tabgewinde_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabgewinde.Enter
         ' Read only when the page is really entered, as in tabmaterial_Enter.
         If section = "Gewinde" Then Exit Sub
+        On Error GoTo L0
         filecontent = FileIO.FileSystem.ReadAllText(path & "\alibre_unicode.thd") 'unveränderte quelldatei einlesen
         ' Same CR split as for the material file, with an LF before the first line too, so every
         ' line starts with an LF.
@@ -329,5 +338,9 @@ L0:     tabstart.Show()
         section = "Gewinde"
         parse_gewinde()
         lock_gewinde()
+        Exit Sub
+' checkfiles looks for the material file only, so a missing thread file, like any error while
+' reading or parsing, ends here as in tabmaterial_Enter instead of stopping the program.
+L0:     tabstart.Show()
     End Sub
 End Class

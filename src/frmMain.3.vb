@@ -96,6 +96,9 @@ Partial Public Class frmMain
                 save_gewinde()
             End If
         End If
+        ' After No the edits are dropped, as the page is read again on return; otherwise the next
+        ' page's Leave would ask again and write these empty fields into its own entry.
+        changed = False
         section = ""
     End Sub
 
@@ -121,10 +124,10 @@ Partial Public Class frmMain
                     'lesestelle gefunden
                     content.Add(orig(actpos).Substring(2))
                     ' The partner line must start, after its first character, with "*" plus this
-                    ' record's name up to the first comma. For " *M6, 1.0,..." the name is "M6",
-                    ' so the next line must begin " *M6". A record with no comma, or one on the
-                    ' last line, makes this throw.
-                    If orig(actpos + 1).Substring(1).StartsWith("*" & orig(actpos).Substring(2, orig(actpos).Substring(2).IndexOf(","))) Then
+                    ' record's name and its comma. For " *M6, 1.0,..." the name is "M6", so the
+                    ' next line must begin " *M6," and " *M6x0.75," is a thread of its own. A record
+                    ' on the last line has no partner.
+                    If actpos + 1 < orig.Length AndAlso orig(actpos + 1).Substring(1).StartsWith("*" & orig(actpos).Substring(2, orig(actpos).Substring(2).IndexOf(",") + 1)) Then
                         content2.Add(orig(actpos + 1).Substring(2))
                         ' Raising the loop counter skips the partner line so it is not read again
                         ' as a record of its own.

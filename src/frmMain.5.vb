@@ -4,10 +4,11 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The edits are written into the previous row at oldindex before anything else happens. The
     ''' reload at the end runs whether the user answered Yes or No, and even when nothing changed.
-    ''' It is skipped when no entry is selected: a save rebuilds the list without a selection.
+    ''' A save rebuilds the list without a selection, so the chosen entry is selected again.
     ''' </summary>
     Private Sub lstgewinde_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstgewinde.SelectedIndexChanged
         If changed = True Then
+            Dim gewählt As Integer = lstgewinde.SelectedIndex
             If MsgBox("Save Changes?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 If newpos.Equals(-1) Then
                     ' A metric row stored as 0 has no array to write into, so it is left as it is.
@@ -91,11 +92,13 @@ Partial Public Class frmMain
                     ' index. E.g. with newpos 3, every later row moves to index + 1 in both lists.
                     content.Insert(newpos, neu)
                     content2.Insert(newpos, neu2)
+                    If newpos <= gewählt Then gewählt = gewählt + 1
                     ' Back to edit mode, so a second save does not insert the row again.
                     newpos = -1
                 End If
                 ' The data is only saved when the user answered Yes.
                 save_gewinde()
+                lstgewinde.SelectedIndex = gewählt
             End If
         End If
         If lstgewinde.SelectedIndex > -1 Then load_gewinde()

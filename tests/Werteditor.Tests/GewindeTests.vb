@@ -23,6 +23,17 @@ Public Class GewindeTests
         form.lstgewinde.SelectedIndex = 2
         Assert.Equal("1.0", form.txtgwisteigung.Text)
         Assert.Equal("", form.txtgwasteigung.Text)
+
+        ' A name that only begins like the thread's is no partner line, also as the last line.
+        File.WriteAllText(Thd, "*M8,1.25,6.8,6H,8,6.6,7.2,6g,8,6.5,7.2,5" & vbCrLf & "*M8x1 Fein,1.0,7.0,6H,8,6.9,7.4,6g,8,6.8,7.3,6")
+        Tab(form, form.tabstart)
+        Tab(form, form.tabgewinde)
+        Assert.Equal({"M8", "M8x1 Fein"}, form.lstgewinde.Items.Cast(Of String))
+        ' Without the thread file the page is entered without an error.
+        File.Delete(Thd)
+        Tab(form, form.tabstart)
+        Tab(form, form.tabgewinde)
+        Assert.Same(form.tabgewinde, form.Tabmain.SelectedTab)
     End Sub
 
     <Fact>
@@ -84,7 +95,7 @@ Public Class GewindeTests
     End Sub
 
     <Fact>
-    Public Sub UnsavedEdit_LeavingTheTabOrSelectingAnotherAsks_YesWrites()
+    Public Sub UnsavedEdit_LeavingTheTabOrSelectingAnotherAsks_YesWrites_NoDropsTheEdit()
         Dim form = StartGewinde()
         Antwort = "Yes"
         ' M8x1 Fein has no partner line.
@@ -103,6 +114,17 @@ Public Class GewindeTests
         form.lstgewinde.SelectedIndex = 0
         Assert.Equal(2, Boxes.Count)
         Assert.StartsWith("*M8x1 Fein,0.75,", Zeilen(Thd).Last())
+
+        ' After No the edit is gone, and leaving the next page asks nothing and writes nothing.
+        Fokus(form.txtgwisteigung)
+        form.txtgwisteigung.Text = "0.8"
+        Antwort = "No"
+        Tab(form, form.tabmaterial)
+        Dim material = File.ReadAllBytes(Mtl)
+        Antwort = "Yes"
+        Tab(form, form.tabstart)
+        Assert.Equal(3, Boxes.Count)
+        Assert.Equal(material, File.ReadAllBytes(Mtl))
     End Sub
 
     <Fact>
