@@ -45,7 +45,7 @@ Partial Class frmMain
     Friend WithEvents cmbgewnew As System.Windows.Forms.Button
     Friend WithEvents lstgewinde As System.Windows.Forms.ListBox
     Friend WithEvents tabmaterial As System.Windows.Forms.TabPage
-    Friend WithEvents txtmatvolumen As System.Windows.Forms.ComboBox
+    Friend WithEvents txtmatmasse As System.Windows.Forms.ComboBox
     Friend WithEvents txtmatlänge As System.Windows.Forms.ComboBox
 
 End Class

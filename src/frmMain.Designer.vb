@@ -51,7 +51,7 @@ Partial Class frmMain
         Me.cmbgewnew = New System.Windows.Forms.Button()
         Me.lstgewinde = New System.Windows.Forms.ListBox()
         Me.tabmaterial = New System.Windows.Forms.TabPage()
-        Me.txtmatvolumen = New System.Windows.Forms.ComboBox()
+        Me.txtmatmasse = New System.Windows.Forms.ComboBox()
         Me.txtmatlänge = New System.Windows.Forms.ComboBox()
         Me.txtmatdichte = New System.Windows.Forms.MaskedTextBox()
         Me.txtmatname = New System.Windows.Forms.MaskedTextBox()
@@ -460,7 +460,7 @@ Partial Class frmMain
         '
         'tabmaterial
         '
-        Me.tabmaterial.Controls.Add(Me.txtmatvolumen)
+        Me.tabmaterial.Controls.Add(Me.txtmatmasse)
         Me.tabmaterial.Controls.Add(Me.txtmatlänge)
         Me.tabmaterial.Controls.Add(Me.txtmatdichte)
         Me.tabmaterial.Controls.Add(Me.txtmatname)
@@ -481,15 +481,15 @@ Partial Class frmMain
         Me.tabmaterial.Text = "Material"
         Me.tabmaterial.UseVisualStyleBackColor = True
         '
-        'txtmatvolumen
+        'txtmatmasse
         '
-        Me.txtmatvolumen.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.txtmatvolumen.FormattingEnabled = True
-        Me.txtmatvolumen.Items.AddRange(New Object() {"gram", "kilogram", "lbs"})
-        Me.txtmatvolumen.Location = New System.Drawing.Point(377, 237)
-        Me.txtmatvolumen.Name = "txtmatvolumen"
-        Me.txtmatvolumen.Size = New System.Drawing.Size(149, 21)
-        Me.txtmatvolumen.TabIndex = 12
+        Me.txtmatmasse.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.txtmatmasse.FormattingEnabled = True
+        Me.txtmatmasse.Items.AddRange(New Object() {"gram", "kilogram", "lbs"})
+        Me.txtmatmasse.Location = New System.Drawing.Point(377, 237)
+        Me.txtmatmasse.Name = "txtmatmasse"
+        Me.txtmatmasse.Size = New System.Drawing.Size(149, 21)
+        Me.txtmatmasse.TabIndex = 12
         '
         'txtmatlänge
         '

@@ -86,7 +86,7 @@ L0:     tabstart.Show()
                     If Not content(oldindex).Equals(0) Then
                         content(oldindex)(0) = txtmatname.Text
                         content(oldindex)(1) = txtmatdichte.Text
-                        content(oldindex)(2) = txtmatvolumen.Text
+                        content(oldindex)(2) = txtmatmasse.Text
                         content(oldindex)(3) = txtmatlänge.Text
                         lstmat.Items(oldindex) = txtmatname.Text
                     End If
@@ -94,7 +94,7 @@ L0:     tabstart.Show()
                     Dim array(3) As String
                     array(0) = txtmatname.Text
                     array(1) = txtmatdichte.Text
-                    array(2) = txtmatvolumen.Text
+                    array(2) = txtmatmasse.Text
                     array(3) = txtmatlänge.Text
                     content.Insert(newpos, array)
                     newpos = -1
@@ -168,7 +168,7 @@ L0:     tabstart.Show()
     Private Sub load_material()
         txtmatname.Text = content(lstmat.SelectedIndex)(0)
         txtmatdichte.Text = content(lstmat.SelectedIndex)(1)
-        txtmatvolumen.Text = content(lstmat.SelectedIndex)(2)
+        txtmatmasse.Text = content(lstmat.SelectedIndex)(2)
         txtmatlänge.Text = content(lstmat.SelectedIndex)(3)
         unlock_material()
         ' oldindex records which entry the fields belong to, so a later save goes to the right
@@ -215,11 +215,11 @@ L0:     tabstart.Show()
         txtmatname.Enabled = False
         txtmatdichte.Enabled = False
         txtmatlänge.Enabled = False
-        txtmatvolumen.Enabled = False
+        txtmatmasse.Enabled = False
         txtmatname.Text = ""
         txtmatdichte.Text = ""
         txtmatlänge.Text = ""
-        txtmatvolumen.Text = ""
+        txtmatmasse.Text = ""
         cmbMatdel.Enabled = False
         cmbMatsave.Enabled = False
         cmbMatreset.Enabled = False
@@ -228,7 +228,7 @@ L0:     tabstart.Show()
         txtmatname.Enabled = True
         txtmatdichte.Enabled = True
         txtmatlänge.Enabled = True
-        txtmatvolumen.Enabled = True
+        txtmatmasse.Enabled = True
         cmbMatdel.Enabled = True
         cmbMatneu.Enabled = True
         cmbMatsave.Enabled = True
@@ -246,7 +246,7 @@ L0:     tabstart.Show()
                         If Not content(oldindex).Equals(0) Then
                             content(oldindex)(0) = txtmatname.Text
                             content(oldindex)(1) = txtmatdichte.Text
-                            content(oldindex)(2) = txtmatvolumen.Text
+                            content(oldindex)(2) = txtmatmasse.Text
                             content(oldindex)(3) = txtmatlänge.Text
                             lstmat.Items(oldindex) = txtmatname.Text
                         End If
@@ -254,7 +254,7 @@ L0:     tabstart.Show()
                         Dim array(3) As String
                         array(0) = txtmatname.Text
                         array(1) = txtmatdichte.Text
-                        array(2) = txtmatvolumen.Text
+                        array(2) = txtmatmasse.Text
                         array(3) = txtmatlänge.Text
                         content.Insert(newpos, array)
                         If newpos <= gewählt Then gewählt = gewählt + 1
@@ -287,7 +287,7 @@ L0:     tabstart.Show()
     Private Sub txtmatlänge_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmatlänge.Leave
         changed = True
     End Sub
-    Private Sub txtmatvolumen_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmatvolumen.Leave
+    Private Sub txtmatmasse_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmatmasse.Leave
         changed = True
     End Sub
     Private Sub cmbMatdel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMatdel.Click
@@ -308,13 +308,13 @@ L0:     tabstart.Show()
         If newpos.Equals(-1) Then
             content(oldindex)(0) = txtmatname.Text
             content(oldindex)(1) = txtmatdichte.Text
-            content(oldindex)(2) = txtmatvolumen.Text
+            content(oldindex)(2) = txtmatmasse.Text
             content(oldindex)(3) = txtmatlänge.Text
         Else
             Dim array(3) As String
             array(0) = txtmatname.Text
             array(1) = txtmatdichte.Text
-            array(2) = txtmatvolumen.Text
+            array(2) = txtmatmasse.Text
             array(3) = txtmatlänge.Text
             content.Insert(newpos, array)
             newpos = -1

@@ -13,7 +13,7 @@ Public Class MaterialTests
         Fokus(form.txtmatdichte)
         Assert.Equal("7.85", form.txtmatdichte.Text)
         form.txtmatdichte.Text = "7.9"
-        form.txtmatvolumen.Text = "kilogram"
+        form.txtmatmasse.Text = "kilogram"
         form.txtmatlänge.Text = "mm"
         form.cmbMatsave.PerformClick()
         Assert.Equal("*Steel,7.9,kilogram,mm", Zeilen(Mtl)(3))
@@ -50,7 +50,7 @@ Public Class MaterialTests
             Neu(form.cmbMatneu, fall.Item1)
             form.txtmatname.Text = fall.Item1
             form.txtmatdichte.Text = "1.5"
-            form.txtmatvolumen.Text = "gram"
+            form.txtmatmasse.Text = "gram"
             form.txtmatlänge.Text = "cm"
             form.cmbMatsave.PerformClick()
             Assert.Equal(fall.Item2, Namen(Mtl).IndexOf(fall.Item1))
