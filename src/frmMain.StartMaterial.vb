@@ -22,10 +22,9 @@ Partial Public Class frmMain
         If FileIO.FileSystem.FileExists(txtfilepath.Text & "\alibre_unicode.mtl") Then
             lblFileopen.ForeColor = Color.DarkGreen
             lblFileopen.Text = "Alibre System Files found"
-            ' Attribute 32 is archive only, so setting it alone clears read-only and the files can
-            ' be written.
-            SetFileAttributes(path & "\alibre_unicode.thd", 32)
-            SetFileAttributes(path & "\alibre_unicode.mtl", 32)
+            ' Archive alone clears read-only, so the files can be written.
+            SetFileAttributes(path & "\alibre_unicode.thd", IO.FileAttributes.Archive)
+            SetFileAttributes(path & "\alibre_unicode.mtl", IO.FileAttributes.Archive)
             tabgewinde.Show()
             tabmaterial.Show()
         Else
@@ -42,7 +41,7 @@ Partial Public Class frmMain
         Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine
         ' Common AppData from the Shell Folders key is the base, and the system files are expected
         ' below it.
-        Dim regkey1 As Microsoft.Win32.RegistryKey = regkey.OpenSubKey("SOFTWARE\\Microsoft\\Windows\CurrentVersion\\Explorer\\Shell Folders", False)
+        Dim regkey1 As Microsoft.Win32.RegistryKey = regkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", False)
         path = regkey1.GetValue("Common AppData")
         regkey1.Close()
         FolderBrowserDialog1.SelectedPath = path & "\Alibre Design\System Files"
@@ -65,7 +64,7 @@ Partial Public Class frmMain
         ' Splitting on CR alone leaves the LF of each CRLF at the start of every following piece.
         ' An LF is put before the first line too, so parse_material skips one character of every
         ' line before testing the line type.
-        orig = (vbLf & filecontent).Split("" & Chr(13)) 'unveränderte quelldatei umwandeln
+        orig = (vbLf & filecontent).Split(vbCr) 'unveränderte quelldatei umwandeln
         section = "Materialien"
         parse_material()
         lock_material()
@@ -137,9 +136,9 @@ L0:     tabstart.Show()
                 ' The split array may be longer than four, but only entries 0 to 3 are used and
                 ' saved.
                 content(i) = temp.Split(",")
-                content(i)(3) = temparr((temparr.Length - 1)).ToString.Trim
-                content(i)(2) = temparr((temparr.Length - 2)).ToString.Trim
-                content(i)(1) = temparr((temparr.Length - 3)).ToString.Trim
+                content(i)(3) = temparr(temparr.Length - 1).Trim
+                content(i)(2) = temparr(temparr.Length - 2).Trim
+                content(i)(1) = temparr(temparr.Length - 3).Trim
                 temp = ""
                 For x = 0 To temparr.Length - 4
                     temp = temp & temparr(x)
@@ -188,18 +187,15 @@ L0:     tabstart.Show()
     Private Sub add_material()
     End Sub
     Private Sub save_material()
-        Dim i, xl As Integer, x As Integer, y As String
+        Dim i, xl As Integer
         Dim text As String
         text = ""
-        x = 0
         xl = -1
         For i = 0 To content.Count - 1
             If Not content(i).Equals(0) Then
-                y = "*" + content(i)(0) + "," + content(i)(1) + "," + content(i)(2) + "," + content(i)(3)
-                text = text & y & vbCrLf
+                text = text & "*" + content(i)(0) + "," + content(i)(1) + "," + content(i)(2) + "," + content(i)(3) & vbCrLf
             Else
                 xl = i
-                x = x + 1
             End If
         Next
         ' xl is the last marked index. delete_material saves right after marking, so only one
@@ -207,7 +203,7 @@ L0:     tabstart.Show()
         If Not xl.Equals(-1) Then content.RemoveAt(xl)
         ' The header comments go first and the file is overwritten. Comment lines were trimmed and
         ' rejoined with CRLF.
-        FileIO.FileSystem.WriteAllText(path & "\alibre_unicode.mtl", (comment) & text, False)
+        FileIO.FileSystem.WriteAllText(path & "\alibre_unicode.mtl", comment & text, False)
         changed = False
         refresh_material()
     End Sub
@@ -334,7 +330,7 @@ L0:     tabstart.Show()
         filecontent = FileIO.FileSystem.ReadAllText(path & "\alibre_unicode.thd") 'unveränderte quelldatei einlesen
         ' Same CR split as for the material file, with an LF before the first line too, so every
         ' line starts with an LF.
-        orig = (vbLf & filecontent).Split("" & Chr(13)) 'unveränderte quelldatei umwandeln
+        orig = (vbLf & filecontent).Split(vbCr) 'unveränderte quelldatei umwandeln
         section = "Gewinde"
         parse_gewinde()
         lock_gewinde()
