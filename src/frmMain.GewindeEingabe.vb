@@ -145,7 +145,6 @@ Partial Public Class frmMain
 
                 Else
 
-                    content2(oldindex) = 0
                     Dim neu2 As String() = New String(11) {}
                     ''Americanisch Edit
                     neu2(0) = txtgwname.Text 'Bezeichnung
